@@ -1,0 +1,117 @@
+Public Class Form1
+
+    Private Sub Form1_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+        ' On any error the message is shown and the rest of this routine is skipped.
+        On Error GoTo L0
+
+        ' InteropのOCXを非表示にする
+        XJaiCM030MCL.Visible = False
+
+        XJaiCM030MCL.ShowAboutWindow = False
+        XJaiCM030MCL.ShowCommunicationWindow = False
+        XJaiCM030MCL.ShowControlWindow = False
+
+        ' 通信クラスをコンボボックスへ登録
+        Dim commCount, commClassIndex As Integer
+        Dim commClass As String
+
+        ComboBox_Category.Items.Clear()
+        commCount = XJaiCM030MCL.AskCommClassRange(0)
+        commClassIndex = XJaiCM030MCL.AskCommClassRange(1)
+        ' Bounds are inclusive and items are added in order, so a list index equals a class number
+        ' only when the range starts at 0. The selection code relies on that.
+        For commCount = commCount To commClassIndex
+            commClass = XJaiCM030MCL.AskCommClassString(commCount)
+            ComboBox_Category.Items.Add(commClass)
+        Next commCount
+        ' 現在の通信クラスを更新
+        commClassIndex = XJaiCM030MCL.CommClass
+        ' Setting the index raises the category handler, which fills the port list and selects a
+        ' port, and that starts communication. The shutter speed list below is filled only after
+        ' this.
+        ComboBox_Category.SelectedIndex = commClassIndex
+
+        ' シャッタースピードをコンボボックスへ登録
+        Dim shutterSpeedCount, shutterSpeedIndex As Integer
+        Dim shutterSpeedString As String
+
+        ComboBox_ShutterSpeed.Items.Clear()
+        shutterSpeedCount = XJaiCM030MCL.AskShutterSpeedRange(0)
+        shutterSpeedIndex = XJaiCM030MCL.AskShutterSpeedRange(1)
+        For shutterSpeedCount = shutterSpeedCount To shutterSpeedIndex
+            shutterSpeedString = XJaiCM030MCL.AskShutterSpeedString(shutterSpeedCount)
+            ComboBox_ShutterSpeed.Items.Add(shutterSpeedString)
+        Next shutterSpeedCount
+        ' 現在のシャッタースピードを更新
+        ComboBox_ShutterSpeed.SelectedIndex = XJaiCM030MCL.ShutterSpeed
+
+        Exit Sub
+L0:
+        MsgBox(Err.Description)
+        Err.Clear()
+    End Sub
+
+    Private Sub ComboBox_Category_SelectedIndexChanged(ByVal sender As System.Object, _
+                                                       ByVal e As System.EventArgs) Handles ComboBox_Category.SelectedIndexChanged
+        On Error GoTo L0
+
+        ' 選択された通信クラスから通信ポートの変更
+        Dim commClassIndex As Integer
+        Dim commCount, commStart, commPortIndex As Integer
+        Dim commPort As String
+        commClassIndex = ComboBox_Category.SelectedIndex
+        ComboBox_Port.Items.Clear()
+        commStart = XJaiCM030MCL.AskCommPortRange(commClassIndex, 0)
+        commPortIndex = XJaiCM030MCL.AskCommPortRange(commClassIndex, 1)
+        For commCount = commStart To commPortIndex
+            commPort = XJaiCM030MCL.AskCommPortString(commClassIndex, commCount)
+            ComboBox_Port.Items.Add(commPort)
+        Next commCount
+        ' Selecting a port raises the port handler, which starts communication with this category
+        ' and port.
+        ComboBox_Port.SelectedIndex = commStart
+
+        Exit Sub
+L0:
+        MsgBox(Err.Description)
+        Err.Clear()
+    End Sub
+
+    Private Sub ComboBox_Port_SelectedIndexChanged(ByVal sender As System.Object, _
+                                                   ByVal e As System.EventArgs) Handles ComboBox_Port.SelectedIndexChanged
+        On Error GoTo L0
+
+        ' 通信を開始する
+        Dim commClassIndex, commPortIndex As Integer
+        Dim commCode As Integer
+        commClassIndex = ComboBox_Category.SelectedIndex()
+        commPortIndex = ComboBox_Port.SelectedIndex
+        ' Any code other than 0 leaves the shutter mode unchanged and shows no message.
+        commCode = XJaiCM030MCL.StartCommunication(commClassIndex, commPortIndex)
+
+        ' コード別の処理
+        If (0 = commCode) Then
+            ' シャッタースピードモードを設定
+            XJaiCM030MCL.ShutterMode = 0
+        End If
+
+        Exit Sub
+L0:
+        MsgBox(Err.Description)
+        Err.Clear()
+    End Sub
+
+    Private Sub ComboBox_ShutterSpeed_SelectedIndexChanged(ByVal sender As System.Object, _
+                                                           ByVal e As System.EventArgs) Handles ComboBox_ShutterSpeed.SelectedIndexChanged
+        On Error GoTo L0
+
+        ' The speed is applied by its text, not by its list index.
+        XJaiCM030MCL.ShutterSpeedString = ComboBox_ShutterSpeed.GetItemText(ComboBox_ShutterSpeed.SelectedItem)
+
+        Exit Sub
+L0:
+        MsgBox(Err.Description)
+        Err.Clear()
+    End Sub
+
+End Class
