@@ -18,6 +18,11 @@ Public Class Form1Tests
         window.Dispose()
     End Sub
 
+    ' The names of a class's ports, in the control's order.
+    Private Function PortsOf(ByVal commClass As Integer) As IEnumerable(Of String)
+        Return Enumerable.Range(0, camera.AskCommPortRange(commClass, 1) + 1).Select(Function(n) camera.AskCommPortString(commClass, n))
+    End Function
+
     <Fact>
     Public Sub OpeningTheWindowFillsTheListsFromTheControlAndStartsCommunication()
         camera.CommClass = 1
@@ -31,7 +36,7 @@ Public Class Form1Tests
 
         Assert.Equal(Enumerable.Range(0, camera.AskCommClassRange(1) + 1).Select(AddressOf camera.AskCommClassString), category.Items.Cast(Of String)())
         Assert.Equal(1, category.SelectedIndex)
-        Assert.Equal(Enumerable.Range(0, camera.AskCommPortRange(1, 1) + 1).Select(Function(n) camera.AskCommPortString(1, n)), port.Items.Cast(Of String)())
+        Assert.Equal(PortsOf(1), port.Items.Cast(Of String)())
         Assert.Equal(0, port.SelectedIndex)
         Assert.Equal(0, camera.ShutterMode)
         Assert.Equal(Enumerable.Range(0, camera.AskShutterSpeedRange(1) + 1).Select(AddressOf camera.AskShutterSpeedString), shutterSpeed.Items.Cast(Of String)())
@@ -46,7 +51,7 @@ Public Class Form1Tests
 
         category.SelectedIndex = 1
 
-        Assert.Equal(Enumerable.Range(0, camera.AskCommPortRange(1, 1) + 1).Select(Function(n) camera.AskCommPortString(1, n)), port.Items.Cast(Of String)())
+        Assert.Equal(PortsOf(1), port.Items.Cast(Of String)())
         Assert.Equal(0, port.SelectedIndex)
         Assert.Equal(1, camera.CommClass)
     End Sub
