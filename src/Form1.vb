@@ -69,7 +69,7 @@ L0:
         Next commCount
         ' Selecting a port raises the port handler, which starts communication with this category
         ' and port.
-        ComboBox_Port.SelectedIndex = commStart
+        ComboBox_Port.SelectedIndex = 0
 
         Exit Sub
 L0:
@@ -85,7 +85,7 @@ L0:
         Dim commClassIndex, commPortIndex As Integer
         Dim commCode As Integer
         commClassIndex = ComboBox_Category.SelectedIndex()
-        commPortIndex = ComboBox_Port.SelectedIndex
+        commPortIndex = ComboBox_Port.SelectedIndex + XJaiCM030MCL.AskCommPortRange(commClassIndex, 0)
         ' Any code other than 0 leaves the shutter mode unchanged and shows no message.
         commCode = XJaiCM030MCL.StartCommunication(commClassIndex, commPortIndex)
 

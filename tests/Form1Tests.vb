@@ -20,7 +20,8 @@ Public Class Form1Tests
 
     ' The names of a class's ports, in the control's order.
     Private Function PortsOf(ByVal commClass As Integer) As IEnumerable(Of String)
-        Return Enumerable.Range(0, camera.AskCommPortRange(commClass, 1) + 1).Select(Function(n) camera.AskCommPortString(commClass, n))
+        Dim first As Integer = camera.AskCommPortRange(commClass, 0)
+        Return Enumerable.Range(first, camera.AskCommPortRange(commClass, 1) - first + 1).Select(Function(n) camera.AskCommPortString(commClass, n))
     End Function
 
     <Fact>
@@ -54,6 +55,13 @@ Public Class Form1Tests
         Assert.Equal(PortsOf(1), port.Items.Cast(Of String)())
         Assert.Equal(0, port.SelectedIndex)
         Assert.Equal(1, camera.CommClass)
+
+        ' Serial ports are numbered from 1: the first one is still chosen and communicated on.
+        category.SelectedIndex = 0
+
+        Assert.Equal(PortsOf(0), port.Items.Cast(Of String)())
+        Assert.Equal(0, port.SelectedIndex)
+        Assert.Equal(0, camera.CommClass)
     End Sub
 
     <Fact>
