@@ -2,7 +2,7 @@ Public Class Form1
 
     Private Sub Form1_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         ' On any error the message is shown and the rest of this routine is skipped.
-        On Error GoTo L0
+        On Error GoTo ErrorHandler
 
         ' InteropのOCXを非表示にする
         XJaiCM030MCL.Visible = False
@@ -46,14 +46,14 @@ Public Class Form1
         ComboBox_ShutterSpeed.SelectedIndex = XJaiCM030MCL.ShutterSpeed
 
         Exit Sub
-L0:
+ErrorHandler:
         MsgBox(Err.Description)
         Err.Clear()
     End Sub
 
     Private Sub ComboBox_Category_SelectedIndexChanged(ByVal sender As System.Object, _
                                                        ByVal e As System.EventArgs) Handles ComboBox_Category.SelectedIndexChanged
-        On Error GoTo L0
+        On Error GoTo ErrorHandler
 
         ' 選択された通信クラスから通信ポートの変更
         Dim commClassIndex As Integer
@@ -72,14 +72,14 @@ L0:
         ComboBox_Port.SelectedIndex = 0
 
         Exit Sub
-L0:
+ErrorHandler:
         MsgBox(Err.Description)
         Err.Clear()
     End Sub
 
     Private Sub ComboBox_Port_SelectedIndexChanged(ByVal sender As System.Object, _
                                                    ByVal e As System.EventArgs) Handles ComboBox_Port.SelectedIndexChanged
-        On Error GoTo L0
+        On Error GoTo ErrorHandler
 
         ' 通信を開始する
         Dim commClassIndex, commPortIndex As Integer
@@ -96,20 +96,20 @@ L0:
         End If
 
         Exit Sub
-L0:
+ErrorHandler:
         MsgBox(Err.Description)
         Err.Clear()
     End Sub
 
     Private Sub ComboBox_ShutterSpeed_SelectedIndexChanged(ByVal sender As System.Object, _
                                                            ByVal e As System.EventArgs) Handles ComboBox_ShutterSpeed.SelectedIndexChanged
-        On Error GoTo L0
+        On Error GoTo ErrorHandler
 
         ' The speed is applied by its text, not by its list index.
         XJaiCM030MCL.ShutterSpeedString = ComboBox_ShutterSpeed.GetItemText(ComboBox_ShutterSpeed.SelectedItem)
 
         Exit Sub
-L0:
+ErrorHandler:
         MsgBox(Err.Description)
         Err.Clear()
     End Sub
