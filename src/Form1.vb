@@ -84,7 +84,7 @@ ErrorHandler:
         ' 通信を開始する
         Dim commClassIndex, commPortIndex As Integer
         Dim commCode As Integer
-        commClassIndex = ComboBox_Category.SelectedIndex()
+        commClassIndex = ComboBox_Category.SelectedIndex
         commPortIndex = ComboBox_Port.SelectedIndex + XJaiCM030MCL.AskCommPortRange(commClassIndex, 0)
         ' Any code other than 0 leaves the shutter mode unchanged and shows no message.
         commCode = XJaiCM030MCL.StartCommunication(commClassIndex, commPortIndex)
