@@ -13,7 +13,6 @@ Public Class Form1
 
         ' 通信クラスをコンボボックスへ登録
         Dim commCount, commClassIndex As Integer
-        Dim commClass As String
 
         ComboBox_Category.Items.Clear()
         commCount = XJaiCM030MCL.AskCommClassRange(0)
@@ -21,26 +20,22 @@ Public Class Form1
         ' Bounds are inclusive and items are added in order, so a list index equals a class number
         ' only when the range starts at 0. The selection code relies on that.
         For commCount = commCount To commClassIndex
-            commClass = XJaiCM030MCL.AskCommClassString(commCount)
-            ComboBox_Category.Items.Add(commClass)
+            ComboBox_Category.Items.Add(XJaiCM030MCL.AskCommClassString(commCount))
         Next commCount
         ' 現在の通信クラスを更新
-        commClassIndex = XJaiCM030MCL.CommClass
         ' Setting the index raises the category handler, which fills the port list and selects a
         ' port, and that starts communication. The shutter speed list below is filled only after
         ' this.
-        ComboBox_Category.SelectedIndex = commClassIndex
+        ComboBox_Category.SelectedIndex = XJaiCM030MCL.CommClass
 
         ' シャッタースピードをコンボボックスへ登録
         Dim shutterSpeedCount, shutterSpeedIndex As Integer
-        Dim shutterSpeedString As String
 
         ComboBox_ShutterSpeed.Items.Clear()
         shutterSpeedCount = XJaiCM030MCL.AskShutterSpeedRange(0)
         shutterSpeedIndex = XJaiCM030MCL.AskShutterSpeedRange(1)
         For shutterSpeedCount = shutterSpeedCount To shutterSpeedIndex
-            shutterSpeedString = XJaiCM030MCL.AskShutterSpeedString(shutterSpeedCount)
-            ComboBox_ShutterSpeed.Items.Add(shutterSpeedString)
+            ComboBox_ShutterSpeed.Items.Add(XJaiCM030MCL.AskShutterSpeedString(shutterSpeedCount))
         Next shutterSpeedCount
         ' 現在のシャッタースピードを更新
         ComboBox_ShutterSpeed.SelectedIndex = XJaiCM030MCL.ShutterSpeed
@@ -58,14 +53,12 @@ ErrorHandler:
         ' 選択された通信クラスから通信ポートの変更
         Dim commClassIndex As Integer
         Dim commCount, commStart, commPortIndex As Integer
-        Dim commPort As String
         commClassIndex = ComboBox_Category.SelectedIndex
         ComboBox_Port.Items.Clear()
         commStart = XJaiCM030MCL.AskCommPortRange(commClassIndex, 0)
         commPortIndex = XJaiCM030MCL.AskCommPortRange(commClassIndex, 1)
         For commCount = commStart To commPortIndex
-            commPort = XJaiCM030MCL.AskCommPortString(commClassIndex, commCount)
-            ComboBox_Port.Items.Add(commPort)
+            ComboBox_Port.Items.Add(XJaiCM030MCL.AskCommPortString(commClassIndex, commCount))
         Next commCount
         ' Selecting a port raises the port handler, which starts communication with this category
         ' and port.
